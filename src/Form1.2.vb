@@ -1,0 +1,494 @@
+Imports System.Net
+Imports Newtonsoft.Json.Linq
+Imports Microsoft.Web.WebView2
+
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Replaces text in the editor, either all at once or one match at a time with a prompt for
+    ''' each match.
+    ''' </summary>
+    Private Sub FindReplaceToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FindReplaceToolStripMenuItem.Click
+        Dim findText As String = InputBox("Masukkan teks yang ingin dicari:", "Find and Replace - Find")
+        ' InputBox returns an empty string on Cancel as well as on empty input. Stopping here also
+        ' keeps an empty search string out of String.Replace, which throws on it.
+        If String.IsNullOrEmpty(findText) Then
+            MessageBox.Show("Teks tidak diinput.", "Find and Replace", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
+
+        ' An empty answer here, including Cancel, deletes each match instead of replacing it.
+        Dim replaceText As String = InputBox("Masukkan teks pengganti:", "Find and Replace - Replace")
+        ' Cancel on this prompt leaves the text unchanged.
+        Dim replaceAll As DialogResult = MessageBox.Show("Ganti semua kemunculan?", "Find and Replace", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+
+        If replaceAll = DialogResult.Yes Then
+            ' String.Replace matches case exactly, while the stepwise RichTextBox.Find below with
+            ' RichTextBoxFinds.None ignores case, so the two paths can change different sets of
+            ' matches.
+            rtbEditor.Text = rtbEditor.Text.Replace(findText, replaceText)
+            MessageBox.Show("Semua kemunculan telah diganti.", "Find and Replace", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        ElseIf replaceAll = DialogResult.No Then
+            Dim startIndex As Integer = 0
+            Do
+                ' Find returns -1 once no match remains at or after startIndex, which ends the
+                ' loop.
+                Dim foundIndex As Integer = rtbEditor.Find(findText, startIndex, RichTextBoxFinds.None)
+                If foundIndex = -1 Then Exit Do
+
+                rtbEditor.Select(foundIndex, findText.Length)
+                ' Focus keeps the selected match visibly highlighted while the prompt is open.
+                rtbEditor.Focus()
+
+                Dim result As DialogResult = MessageBox.Show("Ganti teks ini?", "Find and Replace", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+                If result = DialogResult.Yes Then
+                    rtbEditor.SelectedText = replaceText
+                    ' The search resumes after the inserted text so that it is never matched
+                    ' again. For example, replacing "a" with "aa" at index 5 resumes at 7;
+                    ' resuming at 6 would find the new "a" and loop forever.
+                    startIndex = foundIndex + replaceText.Length
+                ElseIf result = DialogResult.No Then
+                    ' A skipped match is stepped over by its own length, so a match is not offered
+                    ' twice.
+                    startIndex = foundIndex + findText.Length
+                ElseIf result = DialogResult.Cancel Then
+                    Exit Do
+                End If
+            Loop
+        End If
+    End Sub
+
+    Private Sub CopyToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopyToolStripMenuItem.Click
+        If Not String.IsNullOrEmpty(rtbEditor.SelectedText) Then
+            rtbEditor.Copy()
+        Else
+            MessageBox.Show("Tidak ada teks yang diseleksi untuk disalin.", "Copy", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
+    End Sub
+
+    Private Sub PasteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PasteToolStripMenuItem.Click
+        ' Images are accepted too, because the RichTextBox can paste a bitmap.
+        If Clipboard.ContainsText() OrElse Clipboard.ContainsImage() Then
+            rtbEditor.Paste()
+        Else
+            MessageBox.Show("Clipboard tidak memiliki teks atau gambar.", "Paste", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
+    End Sub
+
+    Private Sub SelectAllToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SelectAllToolStripMenuItem.Click
+        rtbEditor.SelectAll()
+    End Sub
+
+
+    Private Sub CutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CutToolStripMenuItem.Click
+        If Not String.IsNullOrEmpty(rtbEditor.SelectedText) Then
+            rtbEditor.Cut()
+        Else
+            MessageBox.Show("Tidak ada teks yang diseleksi untuk dipotong.", "Cut", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
+    End Sub
+#Region "DNS Lookup"
+
+    ''' <summary>
+    ''' Fetches RDAP data for a domain. Each domain menu item calls this, so every click makes a new
+    ''' request with no caching.
+    ''' </summary>
+    Private Function GetRDAPData(domain As String) As JObject
+        ' The path targets the .com registry only. Other TLDs get an HTTP error, which reaches the
+        ' caller's Catch.
+        Dim rdapUrl As String = $"https://rdap.verisign.com/com/v1/domain/{domain.ToUpper()}"
+        Using client As New WebClient()
+            client.Headers.Add("User-Agent", "AnalystNotepad")
+            ' DownloadString blocks the UI thread until the response arrives. It throws
+            ' WebException on network failure or a non-success status, such as an unknown domain.
+            Dim json As String = client.DownloadString(rdapUrl)
+            ' A body that is not a JSON object throws here. Every caller catches all exceptions
+            ' and shows the message.
+            Return JObject.Parse(json)
+        End Using
+    End Function
+
+    Private Sub LinkToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LinkToolStripMenuItem.Click
+        ' Trim lets a selection with surrounding spaces or line breaks still form a valid URL.
+        Dim domain As String = rtbEditor.SelectedText.Trim()
+        If domain = "" Then
+            MessageBox.Show("Silakan pilih domain di selection.", "Lookup Domain", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
+
+        Try
+            Dim rdapData As JObject = GetRDAPData(domain)
+
+            ' A missing key yields Nothing, and the For Each then throws. That throw ends in the
+            ' Catch, so the user sees an error, not an empty list.
+            Dim links As JArray = rdapData("links")
+            Dim sb As New Text.StringBuilder("Links:" & vbCrLf & vbCrLf)
+
+            For Each link As JObject In links
+                ' Every link must carry rel, href and type. If any one is absent, ToString on
+                ' Nothing aborts the whole listing.
+                sb.AppendLine("Rel   : " & link("rel").ToString())
+                sb.AppendLine("Href  : " & link("href").ToString())
+                sb.AppendLine("Type  : " & link("type").ToString())
+                sb.AppendLine("-------------------------")
+            Next
+
+            ' Clipboard.SetText rejects an empty string. The header text keeps sb non-empty even
+            ' when the array is empty.
+            Clipboard.SetText(sb.ToString())
+            MessageBox.Show(sb.ToString(), "Link Lookup", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            MessageBox.Show("Error mengambil data domain: " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub StatusToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StatusToolStripMenuItem.Click
+        Dim domain As String = rtbEditor.SelectedText.Trim()
+        If domain = "" Then
+            MessageBox.Show("Silakan pilih domain di selection.", "Lookup Domain", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
+
+        Try
+            Dim rdapData As JObject = GetRDAPData(domain)
+
+            Dim status As JArray = rdapData("status")
+            Dim sb As New Text.StringBuilder("Status:" & vbCrLf & vbCrLf)
+            For Each s In status
+                sb.AppendLine(s.ToString())
+            Next
+
+            Clipboard.SetText(sb.ToString())
+            MessageBox.Show(sb.ToString(), "Status Lookup", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            MessageBox.Show("Error mengambil data domain: " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub AbuseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbuseToolStripMenuItem.Click
+        Dim domain As String = rtbEditor.SelectedText.Trim()
+        If domain = "" Then
+            MessageBox.Show("Silakan pilih domain di selection.", "Lookup Domain", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
+
+        Try
+            Dim rdapData As JObject = GetRDAPData(domain)
+
+            Dim entities As JArray = rdapData("entities")
+            Dim abuseContact As String = ""
+
+            ' Abuse contacts are searched only one level down, in the entities nested under each
+            ' top-level entity. Roles on the top-level entities themselves are not checked.
+            For Each entity As JObject In entities
+                If entity("entities") IsNot Nothing Then
+                    For Each subEntity As JObject In entity("entities")
+                        Dim roles As JArray = subEntity("roles")
+                        ' The role match is exact and case-sensitive on "abuse".
+                        If roles IsNot Nothing AndAlso roles.ToObject(Of List(Of String))().Contains("abuse") Then
+                            Dim vcardArray As JArray = subEntity("vcardArray")
+                            ' vcardArray is expected in jCard form, ["vcard", [properties]], so
+                            ' index 1 holds the property list. The count check guards that index.
+                            If vcardArray IsNot Nothing AndAlso vcardArray.Count >= 2 Then
+                                Dim vcard As JArray = vcardArray(1)
+                                ' Each jCard property is [name, parameters, type, value], so
+                                ' item(3) is the value. A property with fewer than four elements
+                                ' throws.
+                                For Each item As JArray In vcard
+                                    Dim tag As String = item(0).ToString().ToLower()
+                                    If tag = "tel" Then
+                                        abuseContact &= "Tel: " & item(3).ToString() & vbCrLf
+                                    ElseIf tag = "email" Then
+                                        abuseContact &= "Email: " & item(3).ToString() & vbCrLf
+                                    End If
+                                Next
+                            End If
+                            ' Exit For leaves only the inner loop. Later top-level entities can
+                            ' still add their own abuse contacts, so the result may list several.
+                            Exit For
+                        End If
+                    Next
+                End If
+            Next
+
+            ' The fallback text also keeps Clipboard.SetText from receiving an empty string.
+            If abuseContact = "" Then
+                abuseContact = "Informasi kontak abuse tidak ditemukan."
+            End If
+
+            Clipboard.SetText(abuseContact)
+            MessageBox.Show(abuseContact, "Abuse Lookup", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            MessageBox.Show("Error mengambil data domain: " & ex.Message)
+        End Try
+    End Sub
+
+
+    Private Sub EventToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EventToolStripMenuItem.Click
+        Dim domain As String = rtbEditor.SelectedText.Trim()
+        If domain = "" Then
+            MessageBox.Show("Silakan pilih domain di selection.", "Lookup Domain", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
+
+        Try
+            Dim rdapData As JObject = GetRDAPData(domain)
+
+            Dim events As JArray = rdapData("events")
+            Dim sb As New Text.StringBuilder("Events:" & vbCrLf & vbCrLf)
+
+            For Each evt As JObject In events
+                sb.AppendLine(evt("eventAction").ToString() & ": " & evt("eventDate").ToString())
+            Next
+
+            ' Here the clipboard is filled only after the dialog is closed, unlike the links,
+            ' status and abuse lookups, which copy first.
+            MessageBox.Show(sb.ToString(), "Events Lookup", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Clipboard.SetText(sb.ToString())
+        Catch ex As Exception
+            MessageBox.Show("Error mengambil data domain: " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub SecureDNSToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SecureDNSToolStripMenuItem.Click
+        Dim domain As String = rtbEditor.SelectedText.Trim()
+        If domain = "" Then
+            MessageBox.Show("Silakan pilih domain di selection.", "Lookup Domain", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
+
+        Try
+            Dim rdapData As JObject = GetRDAPData(domain)
+
+            Dim secureDNS As JObject = rdapData("secureDNS")
+            Dim sb As New Text.StringBuilder("SecureDNS:" & vbCrLf & vbCrLf)
+            ' If secureDNS is absent, the lookup throws and reports an error rather than showing a
+            ' missing value.
+            sb.AppendLine("Delegation Signed: " & secureDNS("delegationSigned").ToString())
+
+            MessageBox.Show(sb.ToString(), "SecureDNS Lookup", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Clipboard.SetText(sb.ToString())
+        Catch ex As Exception
+            MessageBox.Show("Error mengambil data domain: " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub NameServerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NameServerToolStripMenuItem.Click
+        Dim domain As String = rtbEditor.SelectedText.Trim()
+        If domain = "" Then
+            MessageBox.Show("Silakan pilih domain di selection.", "Lookup Domain", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
+
+        Try
+            Dim rdapData As JObject = GetRDAPData(domain)
+
+            Dim nameservers As JArray = rdapData("nameservers")
+            Dim sb As New Text.StringBuilder("Name Servers:" & vbCrLf & vbCrLf)
+            For Each ns As JObject In nameservers
+                sb.AppendLine(ns("ldhName").ToString())
+            Next
+
+            MessageBox.Show(sb.ToString(), "Name Servers Lookup", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Clipboard.SetText(sb.ToString())
+        Catch ex As Exception
+            MessageBox.Show("Error mengambil data domain: " & ex.Message)
+        End Try
+    End Sub
+
+
+    Private Sub RDAPToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RDAPToolStripMenuItem.Click
+        Dim domain As String = rtbEditor.SelectedText.Trim()
+        If domain = "" Then
+            MessageBox.Show("Silakan pilih domain di selection.", "Lookup Domain", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
+
+        Try
+            Dim rdapData As JObject = GetRDAPData(domain)
+
+            ' Ambil bagian rdapConformance
+            Dim conformance As JArray = rdapData("rdapConformance")
+            Dim sb As New Text.StringBuilder("RDAP Conformance:" & vbCrLf & vbCrLf)
+            For Each c In conformance
+                sb.AppendLine(c.ToString())
+            Next
+
+            MessageBox.Show(sb.ToString(), "RDAP Lookup", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Clipboard.SetText(sb.ToString())
+        Catch ex As Exception
+            MessageBox.Show("Error mengambil data domain: " & ex.Message)
+        End Try
+    End Sub
+
+
+
+    Private Sub NoticesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NoticesToolStripMenuItem.Click
+        Dim domain As String = rtbEditor.SelectedText.Trim()
+        If domain = "" Then
+            MessageBox.Show("Silakan pilih domain di selection.", "Lookup Domain", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
+
+        Try
+            Dim rdapData As JObject = GetRDAPData(domain)
+
+            Dim notices As JArray = rdapData("notices")
+            Dim sb As New Text.StringBuilder("Notices:" & vbCrLf & vbCrLf)
+
+            For Each notice As JObject In notices
+                sb.AppendLine("Title       : " & notice("title").ToString())
+                Dim descriptions As JArray = notice("description")
+                If descriptions IsNot Nothing Then
+                    ' description is an array of strings, joined on one line.
+                    sb.AppendLine("Description : " & String.Join(", ", descriptions.ToObject(Of List(Of String))()))
+                End If
+                sb.AppendLine("-------------------------")
+            Next
+
+            MessageBox.Show(sb.ToString(), "Notices Lookup", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Clipboard.SetText(sb.ToString())
+        Catch ex As Exception
+            MessageBox.Show("Error mengambil data domain: " & ex.Message)
+        End Try
+    End Sub
+
+
+
+    Private Sub IPAddressToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IPAddressToolStripMenuItem.Click
+        Dim ip As String = rtbEditor.SelectedText.Trim()
+        If ip = "" Then
+            MessageBox.Show("Silakan pilih IP address pada selection.", "Lookup IP", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
+
+        Try
+            ' The selected text is placed in the query string without escaping.
+            Dim rdapUrl As String = $"https://ipinfo.info/ip_api.php?ip={ip}"
+            Using client As New WebClient()
+                client.Headers.Add("User-Agent", "AnalystNotepad")
+                Dim json As String = client.DownloadString(rdapUrl)
+                Dim rdapData As JObject = JObject.Parse(json)
+
+                Dim sb As New Text.StringBuilder()
+                ' An absent key interpolates as an empty string, so missing fields print as empty
+                ' labels, not errors.
+                sb.AppendLine($"IP: {rdapData("ip")}")
+                sb.AppendLine($"Hostname: {rdapData("hostname")}")
+                sb.AppendLine($"Type: {rdapData("type")}")
+                sb.AppendLine($"Continent: {rdapData("continent_name")} ({rdapData("continent_code")})")
+                sb.AppendLine($"Country: {rdapData("country_name")} ({rdapData("country_code")})")
+                sb.AppendLine($"Region: {rdapData("region_name")} ({rdapData("region_code")})")
+                sb.AppendLine($"City: {rdapData("city")}")
+                sb.AppendLine($"ZIP: {rdapData("zip")}")
+                sb.AppendLine($"Latitude: {rdapData("latitude")}")
+                sb.AppendLine($"Longitude: {rdapData("longitude")}")
+                sb.AppendLine($"MSA: {rdapData("msa")}")
+                sb.AppendLine($"DMA: {rdapData("dma")}")
+                sb.AppendLine($"Radius: {rdapData("radius")}")
+                sb.AppendLine($"IP Routing Type: {rdapData("ip_routing_type")}")
+                sb.AppendLine($"Connection Type: {rdapData("connection_type")}")
+                sb.AppendLine("")
+
+                ' Location info
+                Dim location As JObject = rdapData("location")
+                ' Only an absent key skips a section. A JSON null cannot be converted to JObject,
+                ' and that failure goes to the Catch.
+                If location IsNot Nothing Then
+                    sb.AppendLine("Location:")
+                    sb.AppendLine($"  Geoname ID: {location("geoname_id")}")
+                    sb.AppendLine($"  Capital: {location("capital")}")
+                    Dim languages As JArray = location("languages")
+                    If languages IsNot Nothing Then
+                        Dim langList As New List(Of String)
+                        For Each lang In languages
+                            ' Each language entry is read by key, so the array must hold objects.
+                            langList.Add($"{lang("name")} ({lang("native")})")
+                        Next
+                        sb.AppendLine($"  Languages: {String.Join(", ", langList)}")
+                    End If
+                    sb.AppendLine($"  Country Flag: {location("country_flag")}")
+                    sb.AppendLine($"  Country Flag Emoji: {location("country_flag_emoji")}")
+                    sb.AppendLine($"  Calling Code: {location("calling_code")}")
+                    sb.AppendLine($"  Is EU: {location("is_eu")}")
+                    sb.AppendLine("")
+                End If
+
+                ' Timezone info
+                Dim timeZone As JObject = rdapData("time_zone")
+                If timeZone IsNot Nothing Then
+                    sb.AppendLine("Time Zone:")
+                    sb.AppendLine($"  ID: {timeZone("id")}")
+                    sb.AppendLine($"  Current Time: {timeZone("current_time")}")
+                    sb.AppendLine($"  GMT Offset: {timeZone("gmt_offset")}")
+                    sb.AppendLine($"  Code: {timeZone("code")}")
+                    sb.AppendLine($"  Is Daylight Saving: {timeZone("is_daylight_saving")}")
+                    sb.AppendLine("")
+                End If
+
+                ' Currency info
+                Dim currency As JObject = rdapData("currency")
+                If currency IsNot Nothing Then
+                    sb.AppendLine("Currency:")
+                    sb.AppendLine($"  Code: {currency("code")}")
+                    sb.AppendLine($"  Name: {currency("name")}")
+                    sb.AppendLine($"  Plural: {currency("plural")}")
+                    sb.AppendLine($"  Symbol: {currency("symbol")}")
+                    sb.AppendLine($"  Symbol Native: {currency("symbol_native")}")
+                    sb.AppendLine("")
+                End If
+
+                ' Connection info
+                Dim connection As JObject = rdapData("connection")
+                If connection IsNot Nothing Then
+                    sb.AppendLine("Connection:")
+                    sb.AppendLine($"  ASN: {connection("asn")}")
+                    sb.AppendLine($"  ISP: {connection("isp")}")
+                    sb.AppendLine($"  SLD: {connection("sld")}")
+                    sb.AppendLine($"  TLD: {connection("tld")}")
+                    sb.AppendLine($"  Carrier: {connection("carrier")}")
+                    sb.AppendLine($"  Home: {connection("home")}")
+                    sb.AppendLine($"  Organization Type: {connection("organization_type")}")
+                    sb.AppendLine($"  ISIC Code: {connection("isic_code")}")
+                    sb.AppendLine($"  NAICS Code: {connection("naics_code")}")
+                    sb.AppendLine("")
+                End If
+
+                ' Security info
+                Dim security As JObject = rdapData("security")
+                If security IsNot Nothing Then
+                    sb.AppendLine("Security:")
+                    sb.AppendLine($"  Is Proxy: {security("is_proxy")}")
+                    ' "N/A" appears only when the key is absent. A JSON null is a non-Nothing
+                    ' JValue and prints as empty.
+                    sb.AppendLine($"  Proxy Type: {If(security("proxy_type"), "N/A")}")
+                    sb.AppendLine($"  Is Crawler: {security("is_crawler")}")
+                    sb.AppendLine($"  Crawler Name: {If(security("crawler_name"), "N/A")}")
+                    sb.AppendLine($"  Crawler Type: {If(security("crawler_type"), "N/A")}")
+                    sb.AppendLine($"  Is Tor: {security("is_tor")}")
+                    sb.AppendLine($"  Threat Level: {security("threat_level")}")
+                    sb.AppendLine($"  Threat Types: {If(security("threat_types"), "N/A")}")
+                    sb.AppendLine($"  Proxy Last Detected: {If(security("proxy_last_detected"), "N/A")}")
+                    sb.AppendLine($"  Proxy Level: {If(security("proxy_level"), "N/A")}")
+                    sb.AppendLine($"  VPN Service: {If(security("vpn_service"), "N/A")}")
+                    sb.AppendLine($"  Anonymizer Status: {If(security("anonymizer_status"), "N/A")}")
+                    sb.AppendLine($"  Hosting Facility: {security("hosting_facility")}")
+                    sb.AppendLine("")
+                End If
+
+                ' The text is built once, so the dialog and the clipboard receive identical
+                ' content.
+                Dim result As String = sb.ToString()
+                MessageBox.Show(result, "IP Lookup", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Clipboard.SetText(result)
+            End Using
+        Catch ex As Exception
+            ' Network, parse and conversion failures all end here with an error icon. Nothing is
+            ' copied in that case.
+            MessageBox.Show($"Error mengambil data IP: {ex.Message}", "Lookup IP", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+#End Region
+End Class

@@ -1,0 +1,49 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CopernixToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Strava4ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OpenStreetToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OneMillionToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CitiesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents KartaViewToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents MapIllaryToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents WarpTextToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents InLineWithTextToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SquareToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TightToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ThroughtToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TopAndBottomToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BehindTextToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents InFrontOfTextToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents StyleTextToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BoldToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents MonoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ItalicToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents UnderlineToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents UPPERCASEToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents LowercaseToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TOOGLECASEToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CapitalizeEachWordToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SentenceCaseToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PasteTextOnlyToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents StatusStrip1 As StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel2 As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel3 As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel4 As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel5 As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel6 As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel7 As ToolStripStatusLabel
+    Friend WithEvents WordWrapToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AutoSelectionWordToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TemplateThemeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DarkToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents LightToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SolarizedDarkToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SolarizedLightToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents MonokaiToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DraculaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TwilightToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OceanToolStripMenuItem As ToolStripMenuItem
+End Class

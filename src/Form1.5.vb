@@ -1,0 +1,138 @@
+Imports System.Drawing.Drawing2D
+Imports System.Drawing.Printing
+Imports System.Console
+Imports Microsoft.Web.WebView2.Core
+Imports System.Windows.Forms
+Imports Newtonsoft.Json.Linq
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Public Class MenuItemData
+        Public Property Text As String
+        Public Property Name As String
+        Public Property Shortcut As String
+        Public Property ApiUrl As String
+        Public Property Method As String
+        Public Property DataPost As String
+        Public Property InputMode As String
+        Public Property ResultTemplate As String
+        Public Property IsSeparator As Boolean
+        Public Property IsRedirect As Boolean
+    End Class
+    Public Class ApiConfig
+        Public Property ApiUrl As String
+        Public Property Method As String
+        Public Property DataPost As String
+        Public Property InputMode As String
+        Public Property ResultTemplate As String
+        Public Property IsRedirect As Boolean
+
+    End Class
+
+    Public Class TabConfig
+        Public Property tabs As List(Of TabItem)
+    End Class
+
+    Public Class TabItem
+        Public Property name As String
+        Public Property url As String
+    End Class
+    ''' <summary>
+    ''' Only menu items whose Tag holds an ApiConfig run a request. Any other item just shows its
+    ''' caption.
+    ''' </summary>
+    Private Async Sub ContextMenuItem_Click(sender As Object, e As EventArgs)
+        Dim clickedItem = DirectCast(sender, ToolStripMenuItem)
+
+        If clickedItem.Tag IsNot Nothing AndAlso TypeOf clickedItem.Tag Is ApiConfig Then
+            Dim config = DirectCast(clickedItem.Tag, ApiConfig)
+            Dim selection = rtbEditor.SelectedText
+
+            If config.IsRedirect Then
+                Dim urlFinal = config.ApiUrl
+
+                ' When InputMode is blank, the ${selection} placeholder stays in the link
+                ' unchanged.
+                If Not String.IsNullOrEmpty(config.InputMode) Then
+                    urlFinal = urlFinal.Replace("${selection}", selection)
+                End If
+
+                ' Open URL in default browser
+                Try
+                    ' On .NET Framework, Process.Start with a URL goes through the shell, which
+                    ' opens the default browser.
+                    Process.Start(urlFinal)
+                Catch ex As Exception
+                    MessageBox.Show("Error opening URL: " & ex.Message)
+                End Try
+
+                ' Redirect items never send an API request.
+                Return
+            End If
+            Dim url = config.ApiUrl
+            Dim data = config.DataPost
+
+            ' Placement rule: "url" (any case) always puts the selection in the URL and sends no
+            ' body. Every other value, including a blank one, puts it in the body when DataPost is
+            ' set, and otherwise in the URL.
+            If Not String.IsNullOrEmpty(config.InputMode) Then
+                Select Case config.InputMode.ToLower()
+                    Case "url"
+                        url = url.Replace("${selection}", selection)
+                        data = Nothing
+                    Case "datapost"
+                        If Not String.IsNullOrEmpty(data) Then
+                            data = data.Replace("${selection}", selection)
+                        Else
+                            url = url.Replace("${selection}", selection)
+                        End If
+                    Case Else
+                        ' auto-detect jika InputMode salah nama
+                        If Not String.IsNullOrEmpty(data) Then
+                            data = data.Replace("${selection}", selection)
+                        Else
+                            url = url.Replace("${selection}", selection)
+                        End If
+                End Select
+            Else
+                ' Deteksi otomatis jika InputMode kosong
+                If Not String.IsNullOrEmpty(data) Then
+                    data = data.Replace("${selection}", selection)
+                Else
+                    url = url.Replace("${selection}", selection)
+                End If
+            End If
+            ' The progress bar is hidden on both the success path and the error path, so it never
+            ' stays spinning after a failure.
+            Try
+                ' Mulai tampilkan progress animasi
+                ToolStripProgressBar1.Visible = True
+                ToolStripProgressBar1.Style = ProgressBarStyle.Marquee
+                ToolStripProgressBar1.MarqueeAnimationSpeed = 30
+
+                ' The await resumes on the UI thread, so the progress bar and dialogs below can be
+                ' touched directly.
+                Dim result = Await SendApiRequest(url, config.Method, data)
+
+                ' Sembunyikan lagi setelah selesai
+                ToolStripProgressBar1.Visible = False
+
+                ' JObject.Parse accepts only a JSON object, so a reply that is an array or plain
+                ' text throws and is reported as an API error.
+                Dim json = JObject.Parse(result)
+                Dim replaced = ReplacePlaceholders(config.ResultTemplate, json)
+
+                MessageBox.Show(replaced, "API Result", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                ' Clipboard.SetText rejects an empty string, so a template that renders empty is
+                ' shown and then reported as an error by the catch below.
+                Clipboard.SetText(replaced)
+            Catch ex As Exception
+                ToolStripProgressBar1.Visible = False
+                MessageBox.Show("Error calling API: " & ex.Message)
+            End Try
+        Else
+            MessageBox.Show("Menu yang diklik: " & clickedItem.Text)
+        End If
+    End Sub
+
+End Class
