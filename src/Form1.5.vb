@@ -135,4 +135,80 @@ Partial Public Class Form1
         End If
     End Sub
 
+    ''' <summary>
+    ''' Items that the last load of contextmenu.json added to cmsEditor, removed again on a reload.
+    ''' </summary>
+    Private jsonMenuItems As New List(Of ToolStripItem)
+
+    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        If IO.File.Exists(IO.Path.Combine(Application.StartupPath, "contextmenu.json")) Then
+            LoadContextMenuFromJson()
+        End If
+    End Sub
+
+    Private Sub LoadContextMenuFromJson()
+        Try
+            Dim jsonText As String = IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "contextmenu.json"))
+            Dim menuItems = Newtonsoft.Json.JsonConvert.DeserializeObject(Of List(Of MenuItemData))(jsonText)
+
+            For Each oldItem In jsonMenuItems
+                cmsEditor.Items.Remove(oldItem)
+            Next
+            jsonMenuItems.Clear()
+
+            For Each itemData In menuItems
+                Dim newItem As ToolStripItem
+                If itemData.IsSeparator Then
+                    newItem = New ToolStripSeparator()
+                Else
+                    Dim menuItem As New ToolStripMenuItem(itemData.Text) With {
+                        .Name = itemData.Name,
+                        .Tag = New ApiConfig With {
+                            .ApiUrl = itemData.ApiUrl,
+                            .Method = itemData.Method,
+                            .DataPost = itemData.DataPost,
+                            .InputMode = itemData.InputMode,
+                            .ResultTemplate = itemData.ResultTemplate,
+                            .IsRedirect = itemData.IsRedirect
+                        }
+                    }
+                    If Not String.IsNullOrEmpty(itemData.Shortcut) Then
+                        menuItem.ShortcutKeys = CType(New KeysConverter().ConvertFromInvariantString(itemData.Shortcut), Keys)
+                    End If
+                    AddHandler menuItem.Click, AddressOf ContextMenuItem_Click
+                    newItem = menuItem
+                End If
+                cmsEditor.Items.Add(newItem)
+                jsonMenuItems.Add(newItem)
+            Next
+        Catch ex As Exception
+            MessageBox.Show("Gagal memuat context menu: " & ex.Message, "Context Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Shared ReadOnly apiClient As New Net.Http.HttpClient()
+
+    ''' <summary>
+    ''' POST (any case) sends data as the request body; every other method is a GET. A status
+    ''' outside 2xx throws, and the caller shows the error.
+    ''' </summary>
+    Private Async Function SendApiRequest(url As String, method As String, data As String) As Task(Of String)
+        Dim response As Net.Http.HttpResponseMessage
+        If String.Equals(method, "POST", StringComparison.OrdinalIgnoreCase) Then
+            response = Await apiClient.PostAsync(url, New Net.Http.StringContent(If(data, ""), System.Text.Encoding.UTF8, "application/json"))
+        Else
+            response = Await apiClient.GetAsync(url)
+        End If
+        response.EnsureSuccessStatusCode()
+        Return Await response.Content.ReadAsStringAsync()
+    End Function
+
+    ''' <summary>
+    ''' Each ${path} in the template becomes the value at that JSON path of the reply; a path that
+    ''' is not there becomes empty.
+    ''' </summary>
+    Private Function ReplacePlaceholders(template As String, json As JObject) As String
+        Return System.Text.RegularExpressions.Regex.Replace(If(template, ""), "\$\{(.+?)\}", Function(m) If(json.SelectToken(m.Groups(1).Value)?.ToString(), ""))
+    End Function
+
 End Class
