@@ -13,15 +13,16 @@ Module Program
         Ui.Start()
         For Each test In GetType(Program).Assembly.GetTypes().Where(Function(t) t.Name.EndsWith("Tests")).
                 SelectMany(Function(t) t.GetMethods(BindingFlags.Public Or BindingFlags.Static).Where(Function(m) m.DeclaringType Is t AndAlso m.GetParameters().Length = 0))
-            If args.Length > 0 AndAlso Not test.Name.Contains(args(0)) Then Continue For
+            If args.Length > 0 AndAlso Not (test.DeclaringType.Name & "." & test.Name).Contains(args(0)) Then Continue For
             Window = New Form1()
             Window.Show()
             Ui.Reset()
+            Dim started = Date.Now
             Try
                 test.Invoke(Nothing, Nothing)
                 If Ui.Answers.Count > 0 Then Throw New Exception($"{Ui.Answers.Count} answer(s) not used")
                 passed += 1
-                Console.WriteLine("PASS " & test.DeclaringType.Name & "." & test.Name)
+                Console.WriteLine($"PASS {test.DeclaringType.Name}.{test.Name} ({(Date.Now - started).TotalSeconds:0.0} s)")
             Catch ex As Exception
                 failed += 1
                 Console.WriteLine("FAIL " & test.DeclaringType.Name & "." & test.Name & ": " & If(ex.InnerException, ex).ToString())
@@ -38,7 +39,7 @@ Module Program
         If Not condition Then Throw New Exception("expected: " & what)
     End Sub
 
-    Sub Same(expected As Object, actual As Object)
-        If Not Equals(expected, actual) Then Throw New Exception($"expected <{expected}> but was <{actual}>")
+    Sub Same(expected As Object, actual As Object, Optional about As String = "")
+        If Not Equals(expected, actual) Then Throw New Exception($"expected <{expected}> but was <{actual}> {about}")
     End Sub
 End Module
