@@ -491,4 +491,137 @@ Partial Public Class Form1
         End Try
     End Sub
 #End Region
+
+#Region "LOOKUP"
+    Private Sub MACAddressToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MACAddressToolStripMenuItem.Click
+        Dim mac As String = rtbEditor.SelectedText.Trim()
+        If mac = "" Then
+            MessageBox.Show("Silakan pilih MAC address pada selection.", "Lookup MAC Address", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
+
+        Try
+            Using client As New WebClient()
+                client.Headers.Add("User-Agent", "AnalystNotepad")
+                ' The reply body is the vendor's name as plain text. An unknown address answers 404,
+                ' which throws into the Catch.
+                Dim vendor As String = client.DownloadString($"https://api.macvendors.com/{Uri.EscapeDataString(mac)}")
+                Dim result As String = $"MAC Address: {mac}{vbCrLf}Vendor: {vendor}"
+                MessageBox.Show(result, "MAC Address Lookup", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Clipboard.SetText(result)
+            End Using
+        Catch ex As Exception
+            MessageBox.Show($"Error mengambil data MAC address: {ex.Message}", "Lookup MAC Address", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Sub CombToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CombToolStripMenuItem.Click
+        Dim query As String = rtbEditor.SelectedText.Trim()
+        If query = "" Then
+            MessageBox.Show("Silakan pilih query pada selection.", "Lookup Comb", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
+
+        Try
+            Using client As New WebClient()
+                client.Headers.Add("User-Agent", "AnalystNotepad")
+                ' The COMB search answers {"count": n, "lines": [...]}.
+                Dim json As JObject = JObject.Parse(client.DownloadString($"https://api.proxynova.com/comb?query={Uri.EscapeDataString(query)}"))
+
+                Dim sb As New Text.StringBuilder()
+                sb.AppendLine($"Query: {query}")
+                sb.AppendLine($"Count: {json("count")}")
+                sb.AppendLine()
+                For Each line In json("lines")
+                    sb.AppendLine(line.ToString())
+                Next
+
+                Dim result As String = sb.ToString()
+                MessageBox.Show(result, "Comb Lookup", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Clipboard.SetText(result)
+            End Using
+        Catch ex As Exception
+            MessageBox.Show($"Error mengambil data Comb: {ex.Message}", "Lookup Comb", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Sub UsernameToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UsernameToolStripMenuItem.Click
+        Dim username As String = rtbEditor.SelectedText.Trim()
+        If username = "" Then
+            MessageBox.Show("Silakan pilih username pada selection.", "Lookup Username", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
+
+        ' Profile page of each site; {0} is the username.
+        Dim sites As New Dictionary(Of String, String) From {
+            {"GitHub", "https://github.com/{0}"},
+            {"Instagram", "https://www.instagram.com/{0}/"},
+            {"X", "https://x.com/{0}"},
+            {"TikTok", "https://www.tiktok.com/@{0}"},
+            {"Reddit", "https://www.reddit.com/user/{0}"},
+            {"Telegram", "https://t.me/{0}"}
+        }
+
+        Try
+            Dim sb As New Text.StringBuilder($"Username: {username}" & vbCrLf & vbCrLf)
+            Using client As New WebClient()
+                For Each profileSite In sites
+                    Dim profileUrl As String = String.Format(profileSite.Value, Uri.EscapeDataString(username))
+                    client.Headers("User-Agent") = "AnalystNotepad"
+                    ' A page that answers is a profile; an error status (such as 404) means none.
+                    ' A failure with no answer at all goes to the outer Catch.
+                    Try
+                        client.DownloadString(profileUrl)
+                        sb.AppendLine($"{profileSite.Key}: ditemukan - {profileUrl}")
+                    Catch ex As WebException When ex.Response IsNot Nothing
+                        sb.AppendLine($"{profileSite.Key}: tidak ditemukan")
+                    End Try
+                Next
+            End Using
+
+            Dim result As String = sb.ToString()
+            MessageBox.Show(result, "Username Lookup", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Clipboard.SetText(result)
+        Catch ex As Exception
+            MessageBox.Show($"Error mengambil data username: {ex.Message}", "Lookup Username", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Sub PhoneToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PhoneToolStripMenuItem.Click
+        LookupRegistration("phone?number=", "nomor telepon", "Lookup Phone")
+    End Sub
+
+    Private Sub EmailToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EmailToolStripMenuItem.Click
+        LookupRegistration("email?address=", "email", "Lookup Email")
+    End Sub
+
+    ''' <summary>
+    ''' Asks the registration-lookup API which services the selected phone number or e-mail
+    ''' address is registered with. pathAndParameter is the API path up to the value's "=".
+    ''' </summary>
+    Private Sub LookupRegistration(pathAndParameter As String, what As String, title As String)
+        Dim selection As String = rtbEditor.SelectedText.Trim()
+        If selection = "" Then
+            MessageBox.Show($"Silakan pilih {what} pada selection.", title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
+
+        Try
+            Using client As New WebClient()
+                client.Headers.Add("X-RapidAPI-Host", "registration-lookup.p.rapidapi.com")
+                client.Headers.Add("X-RapidAPI-Key", "YOUR_RAPIDAPI_KEY") ' Ganti dengan API key kamu
+
+                ' The reply lists the services under "registered".
+                Dim json As JObject = JObject.Parse(client.DownloadString($"https://registration-lookup.p.rapidapi.com/{pathAndParameter}{Uri.EscapeDataString(selection)}"))
+                Dim services As List(Of String) = json("registered").ToObject(Of List(Of String))()
+
+                Dim result As String = $"{selection}{vbCrLf}Terdaftar di: {If(services.Count = 0, "-", String.Join(", ", services))}"
+                MessageBox.Show(result, title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Clipboard.SetText(result)
+            End Using
+        Catch ex As Exception
+            MessageBox.Show($"Error mengambil data registrasi: {ex.Message}", title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+#End Region
 End Class

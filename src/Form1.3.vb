@@ -222,7 +222,11 @@ Partial Public Class Form1
 
         newForm.Show()
     End Sub
-    Private Sub OpenMapSearch(urlTemplate As String)
+    ''' <summary>
+    ''' Opens the search URL for the selection. queryFormat builds the query around the selection
+    ''' ({0}) before it is escaped, such as a quoted phrase for an exact match.
+    ''' </summary>
+    Private Sub OpenMapSearch(urlTemplate As String, Optional queryFormat As String = "{0}")
         Dim selection As String = Me.rtbEditor.SelectedText.Trim()
 
         If String.IsNullOrEmpty(selection) Then
@@ -232,7 +236,7 @@ Partial Public Class Form1
 
         ' Escapes every reserved character; a space becomes "%20", so "Jl Sudirman" is sent as
         ' "Jl%20Sudirman". Each template must therefore end with its query parameter name and "=".
-        Dim encodedQuery As String = Uri.EscapeDataString(selection)
+        Dim encodedQuery As String = Uri.EscapeDataString(String.Format(queryFormat, selection))
         Dim url As String = urlTemplate & encodedQuery
 
         ' On .NET Framework, Process.Start with a URL goes through the shell by default, which
@@ -321,6 +325,31 @@ Partial Public Class Form1
 
     Private Sub MapIllaryToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MapIllaryToolStripMenuItem.Click
         OpenMapSearch("https://www.mapillary.com/app/?q=")
+    End Sub
+
+    ' --- Search Keyword: web searches built on the same escaping ---
+    Private Sub ExactMatchToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExactMatchToolStripMenuItem.Click
+        OpenMapSearch("https://www.google.com/search?q=", """{0}""")
+    End Sub
+
+    Private Sub ContainsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ContainsToolStripMenuItem.Click
+        OpenMapSearch("https://www.google.com/search?q=")
+    End Sub
+
+    Private Sub SearchAllSosmedToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SearchAllSosmedToolStripMenuItem.Click
+        OpenMapSearch("https://www.google.com/search?q=", """{0}"" (site:facebook.com OR site:instagram.com OR site:x.com OR site:twitter.com OR site:tiktok.com OR site:linkedin.com OR site:youtube.com)")
+    End Sub
+
+    Private Sub SearchInUrlToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SearchInUrlToolStripMenuItem.Click
+        OpenMapSearch("https://www.google.com/search?q=", "inurl:{0}")
+    End Sub
+
+    Private Sub SearchInTitleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SearchInTitleToolStripMenuItem.Click
+        OpenMapSearch("https://www.google.com/search?q=", "intitle:{0}")
+    End Sub
+
+    Private Sub SearchInAllDocToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SearchInAllDocToolStripMenuItem.Click
+        OpenMapSearch("https://www.google.com/search?q=", "{0} (filetype:pdf OR filetype:doc OR filetype:docx OR filetype:xls OR filetype:xlsx OR filetype:ppt OR filetype:pptx)")
     End Sub
 
 #End Region

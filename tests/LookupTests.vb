@@ -117,3 +117,48 @@ Module LookupTests
         ExpectUrl("https://www.product-home.example")
     End Sub
 End Module
+
+''' <summary>Registration, Username, MAC Address, Comb and the Search Keyword items.</summary>
+Module MoreLookupTests
+    Public Sub MacAddressVendorOrUnknown()
+        Dim shown = Lookup(Window.MACAddressToolStripMenuItem, "00:1a:11:22:33:44")
+        Same("MAC Address: 00:1a:11:22:33:44" & vbCrLf & "Vendor: Google, Inc.", shown)
+        Same(shown, Clipboard.GetText())
+        Check(Lookup(Window.MACAddressToolStripMenuItem, "AA-BB-CC-00-11-22").StartsWith("Error mengambil data MAC address: ") AndAlso LastMessage().Contains("404"), "unknown vendor")
+    End Sub
+
+    Public Sub CombCountAndLines()
+        Dim shown = Lookup(Window.CombToolStripMenuItem, "Budi.Santoso")
+        Check(shown.Contains("Count: 2") AndAlso shown.Contains("budi.santoso@contoh.example:rahasia123") AndAlso Not shown.Contains("sari"), shown)
+        Same(shown, Clipboard.GetText())
+    End Sub
+
+    Public Sub UsernameFoundOnSomeSites()
+        Dim shown = Lookup(Window.UsernameToolStripMenuItem, "sari.dewi")
+        For Each part In {"Instagram: ditemukan - https://www.instagram.com/sari.dewi/", "X: ditemukan - https://x.com/sari.dewi",
+                          "GitHub: tidak ditemukan", "TikTok: tidak ditemukan", "Reddit: tidak ditemukan", "Telegram: tidak ditemukan"}
+            Check(shown.Contains(part), $"<{part}> in <{shown}>")
+        Next
+    End Sub
+
+    Public Sub RegistrationPhoneAndEmail()
+        Same("+6281234567890" & vbCrLf & "Terdaftar di: WhatsApp, Telegram, Shopee", Lookup(Window.PhoneToolStripMenuItem, " +6281234567890 "))
+        Same("budi.santoso@contoh.example" & vbCrLf & "Terdaftar di: Facebook, Tokopedia, Spotify", Lookup(Window.EmailToolStripMenuItem, "budi.santoso@contoh.example"))
+        Same("lain@contoh.example" & vbCrLf & "Terdaftar di: -", Lookup(Window.EmailToolStripMenuItem, "lain@contoh.example"))
+        Same(LastMessage(), Clipboard.GetText())
+        Same("Silakan pilih nomor telepon pada selection.", Lookup(Window.PhoneToolStripMenuItem, ""))
+    End Sub
+
+    Public Sub SearchKeywordItemsOpenTheirQueries()
+        Dim q = "https://www.google.com/search?q="
+        For Each pair In {(Window.ExactMatchToolStripMenuItem, q & "%22Budi%20Santoso%22"),
+                          (Window.ContainsToolStripMenuItem, q & "Budi%20Santoso"),
+                          (Window.SearchAllSosmedToolStripMenuItem, q & "%22Budi%20Santoso%22%20%28site%3Afacebook.com%20OR%20site%3Ainstagram.com%20OR%20site%3Ax.com%20OR%20site%3Atwitter.com%20OR%20site%3Atiktok.com%20OR%20site%3Alinkedin.com%20OR%20site%3Ayoutube.com%29"),
+                          (Window.SearchInUrlToolStripMenuItem, q & "inurl%3ABudi%20Santoso"),
+                          (Window.SearchInTitleToolStripMenuItem, q & "intitle%3ABudi%20Santoso"),
+                          (Window.SearchInAllDocToolStripMenuItem, q & "Budi%20Santoso%20%28filetype%3Apdf%20OR%20filetype%3Adoc%20OR%20filetype%3Adocx%20OR%20filetype%3Axls%20OR%20filetype%3Axlsx%20OR%20filetype%3Appt%20OR%20filetype%3Apptx%29")}
+            Lookup(pair.Item1, "Budi Santoso")
+            ExpectUrl(pair.Item2)
+        Next
+    End Sub
+End Module

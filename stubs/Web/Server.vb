@@ -79,7 +79,23 @@ Module Server
                     {"text", text}, {"length", text.Length}, {"upper", text.ToUpperInvariant()},
                     {"words", text.Split({" "c, ChrW(9), ChrW(10), ChrW(13)}, StringSplitOptions.RemoveEmptyEntries).Length}
                 }.ToString()
+            Case "api.macvendors.com"
+                Dim oui = New String(rest.ToUpperInvariant().Where(AddressOf Uri.IsHexDigit).Take(6).ToArray())
+                Return data("macvendors")(oui)?.ToString()
+            Case "api.proxynova.com"
+                Dim search = If(query("query"), "")
+                Dim lines = data("comb").Where(Function(l) l.ToString().IndexOf(search, StringComparison.OrdinalIgnoreCase) >= 0).ToArray()
+                Return New JObject From {{"count", lines.Length}, {"lines", New JArray(lines)}}.ToString()
+            Case "registration-lookup.p.rapidapi.com"
+                Dim value = If(query("number"), query("address"))
+                Return New JObject From {{"query", value}, {"registered", If(data("registrations")(If(value, "")), New JArray())}}.ToString()
         End Select
+        ' Profile pages: the last part of the path, without "@", is the username.
+        Dim users = data("profiles")(host)
+        If users IsNot Nothing Then
+            Dim user = rest.TrimEnd("/"c).Split("/"c).Last().TrimStart("@"c)
+            Return If(users.Values(Of String)().Contains(user), $"<html><body>Profil {user}</body></html>", Nothing)
+        End If
         Return Nothing
     End Function
 
