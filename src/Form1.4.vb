@@ -111,6 +111,57 @@ Partial Public Class Form1
         End If
     End Sub
 
+    Private Sub LoadLocalTabToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LoadLocalTabToolStripMenuItem.Click
+        Dim ofd As New OpenFileDialog()
+        ofd.Filter = "JSON Files (*.json)|*.json|All Files (*.*)|*.*"
+        ofd.Title = "Pilih file tab JSON"
+        If ofd.ShowDialog() = DialogResult.OK Then
+            Try
+                Dim config = Newtonsoft.Json.JsonConvert.DeserializeObject(Of TabConfig)(File.ReadAllText(ofd.FileName))
+                For Each tabItem In config.tabs
+                    ' A page with the tab's name is used (the empty pages are there for this);
+                    ' otherwise a new page is added. A page keeps one web view across reloads.
+                    Dim page As TabPage = TabControl1.TabPages.Cast(Of TabPage)().FirstOrDefault(Function(p) p.Text = tabItem.name)
+                    If page Is Nothing Then
+                        page = New TabPage(tabItem.name)
+                        TabControl1.TabPages.Add(page)
+                    End If
+                    Dim view = page.Controls.OfType(Of Microsoft.Web.WebView2.WinForms.WebView2)().FirstOrDefault()
+                    If view Is Nothing Then
+                        view = New Microsoft.Web.WebView2.WinForms.WebView2() With {.Dock = DockStyle.Fill}
+                        page.Controls.Add(view)
+                    End If
+                    view.Source = New Uri(tabItem.url)
+                Next
+            Catch ex As Exception
+                MessageBox.Show("Terjadi kesalahan saat memuat file tab: " & ex.Message)
+            End Try
+        End If
+    End Sub
+
+    Private Sub SyntaxColorFormatToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SyntaxColorFormatToolStripMenuItem.Click
+        ' The default instance only hides on close, so it keeps the colours picked last time.
+        Dim colors As settings = My.Forms.settings
+        If colors.ShowDialog() <> DialogResult.OK Then Return
+
+        Dim selectionStart As Integer = rtbEditor.SelectionStart
+        Dim selectionLength As Integer = rtbEditor.SelectionLength
+        ' Later patterns are applied over earlier ones, so an e-mail address or URL keeps its own
+        ' colour over a username, number or phone inside it. A username's "@" must not follow a
+        ' character of a name, which leaves out the "@" of an e-mail address.
+        For Each rule In {("(?<![\w.+-])@\w+(\.\w+)*", colors.UsernameColor),
+                          ("\b\d{16}\b", colors.NIKColor),
+                          ("\+\d[\d -]{6,}\d", colors.PhoneColor),
+                          ("[\w.+-]+@[\w-]+(\.[\w-]+)+", colors.EmailColor),
+                          ("(https?://|www\.)\S+", colors.URLColor)}
+            For Each found As Match In Regex.Matches(rtbEditor.Text, rule.Item1)
+                rtbEditor.Select(found.Index, found.Length)
+                rtbEditor.SelectionColor = rule.Item2
+            Next
+        Next
+        rtbEditor.Select(selectionStart, selectionLength)
+    End Sub
+
     Private Sub ChangeLogToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ChangeLogToolStripMenuItem.Click
 
     End Sub
@@ -133,6 +184,33 @@ Partial Public Class Form1
         Catch ex As Exception
             MessageBox.Show("Tidak dapat membuka Telegram: " & ex.Message)
         End Try
+    End Sub
+
+    Private Sub aboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles aboutToolStripMenuItem.Click
+
+    End Sub
+
+    Private Sub msAbout_Click(sender As Object, e As EventArgs) Handles msAbout.Click
+        MessageBox.Show("Analyst Notepad" & vbCrLf &
+                        "Versi " & My.Application.Info.Version.ToString(3) & vbCrLf & vbCrLf &
+                        "Notepad rich text untuk investigator: mencatat kasus, memformat teks, membuat PDF, " &
+                        "dan melakukan lookup domain, IP, IMEI, IMSI, username, serta pencarian kata kunci dari teks yang dipilih.",
+                        "About", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    Private Sub ActivateLicenseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ActivateLicenseToolStripMenuItem.Click
+        Dim licenseKey As String = InputBox("Masukkan license key (AAAA-BBBB-CCCC-DDDD):", "Activate License")
+        ' InputBox returns an empty string on Cancel as well as on empty input.
+        If String.IsNullOrEmpty(licenseKey) Then
+            MessageBox.Show("License key tidak diinput.", "Activate License", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
+
+        If ValidateLicense(licenseKey) Then
+            MessageBox.Show("License key valid. Aktivasi berhasil.", "Activate License", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Else
+            MessageBox.Show("License key tidak valid.", "Activate License", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
     End Sub
 
     Public Function ValidateLicense(licenseKey As String) As Boolean

@@ -61,11 +61,13 @@ Public Class settings
     End Sub
 
     ''' <summary>
-    ''' Every close is cancelled and the form only hidden, so this instance and its colour
-    ''' properties stay readable by the caller and can be shown again. The title-bar close button
-    ''' hides it too.
+    ''' The form is only hidden on close, so this instance and its colour properties stay readable
+    ''' by the caller and can be shown again. Closing a modal dialog only hides it anyway, so there
+    ''' the close goes ahead and ShowDialog returns the OK or Cancel result; any other close is
+    ''' cancelled and the form hidden. The title-bar close button hides it too.
     ''' </summary>
     Private Sub settings_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If Me.Modal Then Return
         e.Cancel = True
         Me.Hide()
     End Sub

@@ -9,6 +9,7 @@ Imports System.Reflection
 Module Ui
     Public ReadOnly Answers As New Queue(Of Object)
     Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly answering As New HashSet(Of Form)
     Private WithEvents ticker As New Timer With {.Interval = 30}
 
     Sub Start()
@@ -18,6 +19,7 @@ Module Ui
     Sub Reset()
         Answers.Clear()
         Messages.Clear()
+        answering.Clear()
     End Sub
 
     Sub Answer(ParamArray values As Object())
@@ -49,7 +51,7 @@ Module Ui
     End Function
 
     Private Sub ticker_Tick(sender As Object, e As EventArgs) Handles ticker.Tick
-        For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible AndAlso f.Modal).ToList()
+        For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible AndAlso f.Modal AndAlso Not answering.Contains(f)).ToList()
             Try
                 Respond(dialog)
             Catch ex As Exception
@@ -67,8 +69,17 @@ Module Ui
         End If
         Dim value = If(Answers.Count > 0, Answers.Dequeue(), Nothing)
         If TypeOf value Is Action(Of Form) Then
-            CType(value, Action(Of Form))(dialog)
-            dialog.Close()
+            ' Run after this tick, so that a dialog the action opens is answered by the next ticks.
+            answering.Add(dialog)
+            dialog.BeginInvoke(New Action(Sub()
+                                              Try
+                                                  CType(value, Action(Of Form))(dialog)
+                                              Catch ex As Exception
+                                                  Messages.Add("UI HELPER ERROR: " & ex.Message)
+                                              End Try
+                                              If dialog.Visible Then dialog.Close()
+                                              answering.Remove(dialog)
+                                          End Sub))
             Return
         End If
         If value Is Nothing Then
