@@ -14,7 +14,6 @@ Namespace Microsoft.Office.Core
     End Enum
 
     Public Enum MsoTriState
-        msoTrue = -1
         msoFalse = 0
     End Enum
 End Namespace
@@ -182,10 +181,10 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Public Class Shape
-        Public Property Left As Single
-        Public Property Top As Single
-        Public Property Width As Single
-        Public Property Height As Single
+        Friend Property Left As Single
+        Friend Property Top As Single
+        Friend Property Width As Single
+        Friend Property Height As Single
         Public ReadOnly Property Fill As New FillFormat()
         Public ReadOnly Property Line As New LineFormat()
         Public ReadOnly Property WrapFormat As New WrapFormat()
