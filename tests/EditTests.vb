@@ -1,10 +1,5 @@
 ''' <summary>The main window's start and the EDIT menu and right-click items that need no network.</summary>
 Module EditTests
-    Private Sub Type(text As String, Optional selectFrom As Integer = 0, Optional selectLength As Integer = 0)
-        Window.rtbEditor.Text = text
-        Window.rtbEditor.Select(selectFrom, selectLength)
-    End Sub
-
     Public Sub MainWindowOpensWithEmptyEditorAndIcon()
         Check(Window.Icon IsNot Nothing, "the placeholder icon from Form1.resx")
         Same("", Window.rtbEditor.Text)

@@ -1,10 +1,5 @@
 ''' <summary>Save/Load Project, Exit, font, images, colours, align, inserts, Find and the title.</summary>
 Module EditorTests
-    Private Sub Type(text As String, Optional selectFrom As Integer = 0, Optional selectLength As Integer = 0)
-        Window.rtbEditor.Text = text
-        Window.rtbEditor.Select(selectFrom, selectLength)
-    End Sub
-
     ''' <summary>A 6x4 picture in one colour, saved as a PNG file.</summary>
     Private Function RedPicture(Optional path As String = Nothing) As Bitmap
         Dim picture As New Bitmap(6, 4)

@@ -35,6 +35,12 @@ Module Program
         Return If(failed = 0, 0, 1)
     End Function
 
+    ''' <summary>Puts the text in the editor and selects a part of it.</summary>
+    Sub Type(text As String, Optional selectFrom As Integer = 0, Optional selectLength As Integer = 0)
+        Window.rtbEditor.Text = text
+        Window.rtbEditor.Select(selectFrom, selectLength)
+    End Sub
+
     Sub Check(condition As Boolean, what As String)
         If Not condition Then Throw New Exception("expected: " & what)
     End Sub
