@@ -23,6 +23,7 @@ Partial Public Class Form1
         If ofd.ShowDialog() = DialogResult.OK Then
             Try
                 rtbEditor.LoadFile(ofd.FileName, RichTextBoxStreamType.RichText)
+                UpdateFormTitle()
                 isDirty = False
             Catch ex As Exception
                 MessageBox.Show("Gagal memuat project: " & ex.Message, "Load Project", MessageBoxButtons.OK, MessageBoxIcon.Error)

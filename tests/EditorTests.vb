@@ -12,15 +12,17 @@ Module EditorTests
 
     Public Sub SaveThenLoadProjectKeepsTextAndColour()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".rtf")
-        Type("Budi merah", 5, 5)
+        Dim text = "CASE NAME :Operasi Senja" & vbLf & "VERSION :2.1" & vbLf & "Budi merah"
+        Type(text, text.Length - 5, 5)
         Answer(Color.Red, file)
         Window.miSetSelectedTextColor.PerformClick()
         Window.msSaveProject.PerformClick()
         Window.NewToolStripMenuItem.PerformClick()
         Answer(file)
         Window.miLoadProject.PerformClick()
-        Same("Budi merah", Window.rtbEditor.Text.TrimEnd())
-        Window.rtbEditor.Select(6, 1)
+        Same(text, Window.rtbEditor.Text.TrimEnd())
+        Same("Analyst Notepad | Operasi Senja --2.1", Window.Text)
+        Window.rtbEditor.Select(text.Length - 4, 1)
         Same(Color.Red.ToArgb(), Window.rtbEditor.SelectionColor.ToArgb())
     End Sub
 
