@@ -54,6 +54,7 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Public Class Document
+        Private Shared ReadOnly Ansi As Encoding = Encoding.GetEncoding(1252)
         Private ReadOnly text As String
         Private ReadOnly textColor As Color
         Private ReadOnly section As New Section()
@@ -103,7 +104,7 @@ Namespace Microsoft.Office.Interop.Word
                     content.AppendLine("(" & line.Replace("\", "\\").Replace("(", "\(").Replace(")", "\)") & ") Tj T*")
                 Next
                 content.AppendLine("ET")
-                objects.Add($"<< /Length {Encoding.GetEncoding(1252).GetByteCount(content.ToString())} >>{vbLf}stream{vbLf}{content}endstream")
+                objects.Add($"<< /Length {Ansi.GetByteCount(content.ToString())} >>{vbLf}stream{vbLf}{content}endstream")
                 objects.Add($"<< /Type /Page /Parent 2 0 R /MediaBox [0 0 {Pt(width)} {Pt(height)}] /Resources << /Font << /F1 3 0 R >> >> /Contents {objects.Count} 0 R >>")
                 kids.Add($"{objects.Count} 0 R")
             Next
@@ -112,16 +113,16 @@ Namespace Microsoft.Office.Interop.Word
             Dim pdf As New StringBuilder("%PDF-1.4" & vbLf)
             Dim offsets As New List(Of Integer)
             For i = 0 To objects.Count - 1
-                offsets.Add(Encoding.GetEncoding(1252).GetByteCount(pdf.ToString()))
+                offsets.Add(Ansi.GetByteCount(pdf.ToString()))
                 pdf.Append($"{i + 1} 0 obj{vbLf}{objects(i)}{vbLf}endobj{vbLf}")
             Next
-            Dim xref = Encoding.GetEncoding(1252).GetByteCount(pdf.ToString())
+            Dim xref = Ansi.GetByteCount(pdf.ToString())
             pdf.Append($"xref{vbLf}0 {objects.Count + 1}{vbLf}0000000000 65535 f {vbLf}")
             For Each offset In offsets
                 pdf.Append($"{offset:D10} 00000 n {vbLf}")
             Next
             pdf.Append($"trailer{vbLf}<< /Size {objects.Count + 1} /Root 1 0 R >>{vbLf}startxref{vbLf}{xref}{vbLf}%%EOF{vbLf}")
-            File.WriteAllBytes(OutputFileName, Encoding.GetEncoding(1252).GetBytes(pdf.ToString()))
+            File.WriteAllBytes(OutputFileName, Ansi.GetBytes(pdf.ToString()))
         End Sub
 
         Private Shared Function Pt(value As Single) As String
