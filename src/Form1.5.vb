@@ -54,7 +54,7 @@ Partial Public Class Form1
                 ' When InputMode is blank, the ${selection} placeholder stays in the link
                 ' unchanged.
                 If Not String.IsNullOrEmpty(config.InputMode) Then
-                    urlFinal = urlFinal.Replace("${selection}", selection)
+                    urlFinal = urlFinal.Replace("${selection}", Uri.EscapeDataString(selection))
                 End If
 
                 ' Open URL in default browser
@@ -74,32 +74,35 @@ Partial Public Class Form1
 
             ' Placement rule: "url" (any case) always puts the selection in the URL and sends no
             ' body. Every other value, including a blank one, puts it in the body when DataPost is
-            ' set, and otherwise in the URL.
+            ' set, and otherwise in the URL. In the URL it is escaped; in the JSON body it is written
+            ' as the content of a JSON string.
+            Dim jsonSelection = Newtonsoft.Json.JsonConvert.ToString(selection)
+            jsonSelection = jsonSelection.Substring(1, jsonSelection.Length - 2)
             If Not String.IsNullOrEmpty(config.InputMode) Then
                 Select Case config.InputMode.ToLower()
                     Case "url"
-                        url = url.Replace("${selection}", selection)
+                        url = url.Replace("${selection}", Uri.EscapeDataString(selection))
                         data = Nothing
                     Case "datapost"
                         If Not String.IsNullOrEmpty(data) Then
-                            data = data.Replace("${selection}", selection)
+                            data = data.Replace("${selection}", jsonSelection)
                         Else
-                            url = url.Replace("${selection}", selection)
+                            url = url.Replace("${selection}", Uri.EscapeDataString(selection))
                         End If
                     Case Else
                         ' auto-detect jika InputMode salah nama
                         If Not String.IsNullOrEmpty(data) Then
-                            data = data.Replace("${selection}", selection)
+                            data = data.Replace("${selection}", jsonSelection)
                         Else
-                            url = url.Replace("${selection}", selection)
+                            url = url.Replace("${selection}", Uri.EscapeDataString(selection))
                         End If
                 End Select
             Else
                 ' Deteksi otomatis jika InputMode kosong
                 If Not String.IsNullOrEmpty(data) Then
-                    data = data.Replace("${selection}", selection)
+                    data = data.Replace("${selection}", jsonSelection)
                 Else
-                    url = url.Replace("${selection}", selection)
+                    url = url.Replace("${selection}", Uri.EscapeDataString(selection))
                 End If
             End If
             ' The progress bar is hidden on both the success path and the error path, so it never

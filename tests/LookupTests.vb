@@ -89,22 +89,22 @@ Module LookupTests
 
     Public Sub ContextMenuApiGetAndPost()
         UpdateMenu()
-        Window.rtbEditor.Text = "halo dunia"
+        Window.rtbEditor.Text = "halo & ""dunia"" #1"
         Window.rtbEditor.SelectAll()
         Window.cmsEditor.Items("miAnalisaGet").PerformClick()
         WaitFor(Function() Messages.Count = 1)
-        ExpectShownAndCopied(Messages(0), "Teks: halo dunia" & vbLf & "Huruf: 10" & vbLf & "Kata: 2")
+        ExpectShownAndCopied(Messages(0), "Teks: halo & ""dunia"" #1" & vbLf & "Huruf: 17" & vbLf & "Kata: 4")
         Window.cmsEditor.Items("miAnalisaPost").PerformClick()
         WaitFor(Function() Messages.Count = 2)
-        ExpectShownAndCopied(Messages(1), "Kapital: HALO DUNIA (2 kata)")
+        ExpectShownAndCopied(Messages(1), "Kapital: HALO & ""DUNIA"" #1 (4 kata)")
     End Sub
 
     Public Sub ContextMenuRedirectOpensUrl()
         UpdateMenu()
-        Window.rtbEditor.Text = "budi"
+        Window.rtbEditor.Text = "budi & sari"
         Window.rtbEditor.SelectAll()
         Window.cmsEditor.Items("miCariWeb").PerformClick()
-        ExpectUrl("https://www.google.com/search?q=budi")
+        ExpectUrl("https://www.google.com/search?q=budi%20%26%20sari")
     End Sub
 
     Public Sub MapSearchOpensEscapedQuery()
