@@ -63,11 +63,12 @@ Public Class settings
     ''' <summary>
     ''' The form is only hidden on close, so this instance and its colour properties stay readable
     ''' by the caller and can be shown again. Closing a modal dialog only hides it anyway, so there
-    ''' the close goes ahead and ShowDialog returns the OK or Cancel result; any other close is
-    ''' cancelled and the form hidden. The title-bar close button hides it too.
+    ''' the close goes ahead and ShowDialog returns the OK or Cancel result. A close that the
+    ''' program's exit or a system shutdown asks for goes ahead too; any other close is cancelled
+    ''' and the form hidden. The title-bar close button hides it too.
     ''' </summary>
     Private Sub settings_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If Me.Modal Then Return
+        If Me.Modal OrElse e.CloseReason <> CloseReason.UserClosing Then Return
         e.Cancel = True
         Me.Hide()
     End Sub

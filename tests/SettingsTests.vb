@@ -46,6 +46,15 @@ Module SettingsTests
         Same(Color.Teal.ToArgb(), ColorInside("3171234567890001"))
     End Sub
 
+    Public Sub SyntaxColorSettingsHideOnCloseButNotOnExit()
+        Dim colors = Global.AnalystNotepad.My.MyProject.Forms.settings
+        For Each reason In {CloseReason.UserClosing, CloseReason.ApplicationExitCall, CloseReason.WindowsShutDown}
+            Dim closing As New FormClosingEventArgs(reason, False)
+            GetType(Form).GetMethod("OnFormClosing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(colors, {closing})
+            Same(reason = CloseReason.UserClosing, closing.Cancel, reason.ToString())
+        Next
+    End Sub
+
     Public Sub LoadLocalTabFillsNamedAndNewPages()
         Dim file = IO.Path.GetTempFileName()
         IO.File.WriteAllText(file, "{""tabs"": [{""name"": ""BTS Analysis"", ""url"": ""https://bts.contoh.example/peta""}, {""name"": ""Peta Baru"", ""url"": ""https://peta.contoh.example/""}]}")
