@@ -76,6 +76,7 @@ Partial Public Class Form1
             End If
 
         Catch ex As Exception
+            MessageBox.Show("Error generating PDF preview: " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub UpdateContextMenuToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UpdateContextMenuToolStripMenuItem.Click
