@@ -226,7 +226,7 @@ Partial Public Class Form1
     ''' Opens the search URL for the selection. queryFormat builds the query around the selection
     ''' ({0}) before it is escaped, such as a quoted phrase for an exact match.
     ''' </summary>
-    Private Sub OpenMapSearch(urlTemplate As String, Optional queryFormat As String = "{0}")
+    Private Sub OpenSearch(urlTemplate As String, Optional queryFormat As String = "{0}")
         Dim selection As String = Me.rtbEditor.SelectedText.Trim()
 
         If String.IsNullOrEmpty(selection) Then
@@ -245,111 +245,111 @@ Partial Public Class Form1
     End Sub
 
     Private Sub GoogleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GoogleToolStripMenuItem.Click
-        OpenMapSearch("https://www.google.com/maps/search/?api=1&query=")
+        OpenSearch("https://www.google.com/maps/search/?api=1&query=")
     End Sub
 
     Private Sub BingToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BingToolStripMenuItem.Click
-        OpenMapSearch("https://www.bing.com/maps?q=")
+        OpenSearch("https://www.bing.com/maps?q=")
     End Sub
 
     Private Sub AppleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AppleToolStripMenuItem.Click
-        OpenMapSearch("https://maps.apple.com/?q=")
+        OpenSearch("https://maps.apple.com/?q=")
 
     End Sub
     Private Sub YandexToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles YandexToolStripMenuItem.Click
-        OpenMapSearch("https://yandex.com/maps/?text=")
+        OpenSearch("https://yandex.com/maps/?text=")
     End Sub
 
     Private Sub ArcgisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ArcgisToolStripMenuItem.Click
-        OpenMapSearch("https://www.arcgis.com/home/webmap/viewer.html?find=")
+        OpenSearch("https://www.arcgis.com/home/webmap/viewer.html?find=")
     End Sub
 
     Private Sub EarthEngineToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EarthEngineToolStripMenuItem.Click
-        OpenMapSearch("https://earthengine.google.com/?q=")
+        OpenSearch("https://earthengine.google.com/?q=")
     End Sub
 
     Private Sub SentinelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SentinelToolStripMenuItem.Click
-        OpenMapSearch("https://sentinel-hub.com/search/?query=")
+        OpenSearch("https://sentinel-hub.com/search/?query=")
     End Sub
 
     ' --- Tambahan lain yang tetap ada ---
     Private Sub ToolforgeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToolforgeToolStripMenuItem.Click
-        OpenMapSearch("https://toolforge.org/?q=")
+        OpenSearch("https://toolforge.org/?q=")
     End Sub
 
     Private Sub FlickrToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FlickrToolStripMenuItem.Click
-        OpenMapSearch("https://www.flickr.com/search/?text=")
+        OpenSearch("https://www.flickr.com/search/?text=")
     End Sub
 
     Private Sub PastvuToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PastvuToolStripMenuItem.Click
-        OpenMapSearch("https://www.pastvu.com/search/?q=")
+        OpenSearch("https://www.pastvu.com/search/?q=")
     End Sub
 
     Private Sub ZoomEarthToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ZoomEarthToolStripMenuItem.Click
-        OpenMapSearch("https://zoom.earth/?query=")
+        OpenSearch("https://zoom.earth/?query=")
     End Sub
 
     Private Sub PeakFinderToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PeakFinderToolStripMenuItem.Click
-        OpenMapSearch("https://peakfinder.org/search.php?search=")
+        OpenSearch("https://peakfinder.org/search.php?search=")
     End Sub
 
     Private Sub WikiMapiaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles WikiMapiaToolStripMenuItem.Click
         ' The query ends up after "#", so it is passed in the URL fragment rather than the query
         ' string.
-        OpenMapSearch("https://wikimapia.org/#lang=en&search=")
+        OpenSearch("https://wikimapia.org/#lang=en&search=")
     End Sub
 
     Private Sub CopernixToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopernixToolStripMenuItem.Click
-        OpenMapSearch("https://www.copernix.io/?query=")
+        OpenSearch("https://www.copernix.io/?query=")
     End Sub
 
     Private Sub Strava4ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Strava4ToolStripMenuItem.Click
-        OpenMapSearch("https://strava4.com/search?query=")
+        OpenSearch("https://strava4.com/search?query=")
     End Sub
 
     Private Sub OpenStreetToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenStreetToolStripMenuItem.Click
-        OpenMapSearch("https://www.openstreetmap.org/search?query=")
+        OpenSearch("https://www.openstreetmap.org/search?query=")
     End Sub
 
     Private Sub OneMillionToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OneMillionToolStripMenuItem.Click
-        OpenMapSearch("https://onemillionmaps.com/search?query=")
+        OpenSearch("https://onemillionmaps.com/search?query=")
     End Sub
 
     Private Sub CitiesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CitiesToolStripMenuItem.Click
-        OpenMapSearch("https://www.cities.com/search?query=")
+        OpenSearch("https://www.cities.com/search?query=")
     End Sub
 
     Private Sub KartaViewToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KartaViewToolStripMenuItem.Click
-        OpenMapSearch("https://kartaview.org/?q=")
+        OpenSearch("https://kartaview.org/?q=")
     End Sub
 
     Private Sub MapIllaryToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MapIllaryToolStripMenuItem.Click
-        OpenMapSearch("https://www.mapillary.com/app/?q=")
+        OpenSearch("https://www.mapillary.com/app/?q=")
     End Sub
 
     ' --- Search Keyword: web searches built on the same escaping ---
     Private Sub ExactMatchToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExactMatchToolStripMenuItem.Click
-        OpenMapSearch("https://www.google.com/search?q=", """{0}""")
+        OpenSearch("https://www.google.com/search?q=", """{0}""")
     End Sub
 
     Private Sub ContainsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ContainsToolStripMenuItem.Click
-        OpenMapSearch("https://www.google.com/search?q=")
+        OpenSearch("https://www.google.com/search?q=")
     End Sub
 
     Private Sub SearchAllSosmedToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SearchAllSosmedToolStripMenuItem.Click
-        OpenMapSearch("https://www.google.com/search?q=", """{0}"" (site:facebook.com OR site:instagram.com OR site:x.com OR site:twitter.com OR site:tiktok.com OR site:linkedin.com OR site:youtube.com)")
+        OpenSearch("https://www.google.com/search?q=", """{0}"" (site:facebook.com OR site:instagram.com OR site:x.com OR site:twitter.com OR site:tiktok.com OR site:linkedin.com OR site:youtube.com)")
     End Sub
 
     Private Sub SearchInUrlToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SearchInUrlToolStripMenuItem.Click
-        OpenMapSearch("https://www.google.com/search?q=", "inurl:{0}")
+        OpenSearch("https://www.google.com/search?q=", "inurl:{0}")
     End Sub
 
     Private Sub SearchInTitleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SearchInTitleToolStripMenuItem.Click
-        OpenMapSearch("https://www.google.com/search?q=", "intitle:{0}")
+        OpenSearch("https://www.google.com/search?q=", "intitle:{0}")
     End Sub
 
     Private Sub SearchInAllDocToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SearchInAllDocToolStripMenuItem.Click
-        OpenMapSearch("https://www.google.com/search?q=", "{0} (filetype:pdf OR filetype:doc OR filetype:docx OR filetype:xls OR filetype:xlsx OR filetype:ppt OR filetype:pptx)")
+        OpenSearch("https://www.google.com/search?q=", "{0} (filetype:pdf OR filetype:doc OR filetype:docx OR filetype:xls OR filetype:xlsx OR filetype:ppt OR filetype:pptx)")
     End Sub
 
 #End Region
