@@ -366,34 +366,34 @@ Partial Public Class Form1
 
         Try
             ' The selected text is placed in the query string without escaping.
-            Dim rdapUrl As String = $"https://ipinfo.info/ip_api.php?ip={ip}"
+            Dim ipUrl As String = $"https://ipinfo.info/ip_api.php?ip={ip}"
             Using client As New WebClient()
                 client.Headers.Add("User-Agent", "AnalystNotepad")
-                Dim json As String = client.DownloadString(rdapUrl)
-                Dim rdapData As JObject = JObject.Parse(json)
+                Dim json As String = client.DownloadString(ipUrl)
+                Dim ipData As JObject = JObject.Parse(json)
 
                 Dim sb As New Text.StringBuilder()
                 ' An absent key interpolates as an empty string, so missing fields print as empty
                 ' labels, not errors.
-                sb.AppendLine($"IP: {rdapData("ip")}")
-                sb.AppendLine($"Hostname: {rdapData("hostname")}")
-                sb.AppendLine($"Type: {rdapData("type")}")
-                sb.AppendLine($"Continent: {rdapData("continent_name")} ({rdapData("continent_code")})")
-                sb.AppendLine($"Country: {rdapData("country_name")} ({rdapData("country_code")})")
-                sb.AppendLine($"Region: {rdapData("region_name")} ({rdapData("region_code")})")
-                sb.AppendLine($"City: {rdapData("city")}")
-                sb.AppendLine($"ZIP: {rdapData("zip")}")
-                sb.AppendLine($"Latitude: {rdapData("latitude")}")
-                sb.AppendLine($"Longitude: {rdapData("longitude")}")
-                sb.AppendLine($"MSA: {rdapData("msa")}")
-                sb.AppendLine($"DMA: {rdapData("dma")}")
-                sb.AppendLine($"Radius: {rdapData("radius")}")
-                sb.AppendLine($"IP Routing Type: {rdapData("ip_routing_type")}")
-                sb.AppendLine($"Connection Type: {rdapData("connection_type")}")
+                sb.AppendLine($"IP: {ipData("ip")}")
+                sb.AppendLine($"Hostname: {ipData("hostname")}")
+                sb.AppendLine($"Type: {ipData("type")}")
+                sb.AppendLine($"Continent: {ipData("continent_name")} ({ipData("continent_code")})")
+                sb.AppendLine($"Country: {ipData("country_name")} ({ipData("country_code")})")
+                sb.AppendLine($"Region: {ipData("region_name")} ({ipData("region_code")})")
+                sb.AppendLine($"City: {ipData("city")}")
+                sb.AppendLine($"ZIP: {ipData("zip")}")
+                sb.AppendLine($"Latitude: {ipData("latitude")}")
+                sb.AppendLine($"Longitude: {ipData("longitude")}")
+                sb.AppendLine($"MSA: {ipData("msa")}")
+                sb.AppendLine($"DMA: {ipData("dma")}")
+                sb.AppendLine($"Radius: {ipData("radius")}")
+                sb.AppendLine($"IP Routing Type: {ipData("ip_routing_type")}")
+                sb.AppendLine($"Connection Type: {ipData("connection_type")}")
                 sb.AppendLine("")
 
                 ' Location info
-                Dim location As JObject = rdapData("location")
+                Dim location As JObject = ipData("location")
                 ' Only an absent key skips a section. A JSON null cannot be converted to JObject,
                 ' and that failure goes to the Catch.
                 If location IsNot Nothing Then
@@ -417,7 +417,7 @@ Partial Public Class Form1
                 End If
 
                 ' Timezone info
-                Dim timeZone As JObject = rdapData("time_zone")
+                Dim timeZone As JObject = ipData("time_zone")
                 If timeZone IsNot Nothing Then
                     sb.AppendLine("Time Zone:")
                     sb.AppendLine($"  ID: {timeZone("id")}")
@@ -429,7 +429,7 @@ Partial Public Class Form1
                 End If
 
                 ' Currency info
-                Dim currency As JObject = rdapData("currency")
+                Dim currency As JObject = ipData("currency")
                 If currency IsNot Nothing Then
                     sb.AppendLine("Currency:")
                     sb.AppendLine($"  Code: {currency("code")}")
@@ -441,7 +441,7 @@ Partial Public Class Form1
                 End If
 
                 ' Connection info
-                Dim connection As JObject = rdapData("connection")
+                Dim connection As JObject = ipData("connection")
                 If connection IsNot Nothing Then
                     sb.AppendLine("Connection:")
                     sb.AppendLine($"  ASN: {connection("asn")}")
@@ -457,7 +457,7 @@ Partial Public Class Form1
                 End If
 
                 ' Security info
-                Dim security As JObject = rdapData("security")
+                Dim security As JObject = ipData("security")
                 If security IsNot Nothing Then
                     sb.AppendLine("Security:")
                     sb.AppendLine($"  Is Proxy: {security("is_proxy")}")
