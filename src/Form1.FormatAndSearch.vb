@@ -106,13 +106,13 @@ Partial Public Class Form1
             End Using
 
             ' Parse sebagai JArray
-            Dim mccList As Newtonsoft.Json.Linq.JArray = Newtonsoft.Json.Linq.JArray.Parse(jsonData)
+            Dim mccList As JArray = JArray.Parse(jsonData)
 
-            Dim foundObj As Newtonsoft.Json.Linq.JObject = Nothing
+            Dim foundObj As JObject = Nothing
             Dim usedMnc As String = ""
 
             ' Cari MNC 3 digit dulu
-            For Each item As Newtonsoft.Json.Linq.JObject In mccList
+            For Each item As JObject In mccList
                 ' Exact string comparison against the list values, so leading zeros must agree.
                 ' Each array element is cast to JObject, and an element of another kind throws
                 ' into the catch below.
@@ -125,7 +125,7 @@ Partial Public Class Form1
 
             ' Kalau 3 digit ngga ketemu, cari 2 digit
             If foundObj Is Nothing Then
-                For Each item As Newtonsoft.Json.Linq.JObject In mccList
+                For Each item As JObject In mccList
                     If item("mcc").ToString() = mcc AndAlso item("mnc").ToString() = mnc2 Then
                         foundObj = item
                         usedMnc = mnc2
