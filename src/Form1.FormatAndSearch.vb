@@ -11,7 +11,7 @@ Imports Newtonsoft.Json.Linq
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "MENU EDIT"
+#Region "LOOKUP IMEI, IMSI"
 
 
     Private Sub IMEIToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IMEIToolStripMenuItem.Click
@@ -193,7 +193,7 @@ Partial Public Class Form1
 #End Region
 
 
-#Region "WINDOW"
+#Region "WINDOW, SEARCH"
     Private Sub NewToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NewToolStripMenuItem.Click
         Dim formatText As String = "CASE NAME" & vbTab & ":Example Case" & vbCrLf &
                       "VERSION" & vbTab & vbTab & ":1.0.0" & vbCrLf &
@@ -272,7 +272,6 @@ Partial Public Class Form1
         OpenSearch("https://sentinel-hub.com/search/?query=")
     End Sub
 
-    ' --- Tambahan lain yang tetap ada ---
     Private Sub ToolforgeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToolforgeToolStripMenuItem.Click
         OpenSearch("https://toolforge.org/?q=")
     End Sub
@@ -327,7 +326,7 @@ Partial Public Class Form1
         OpenSearch("https://www.mapillary.com/app/?q=")
     End Sub
 
-    ' --- Search Keyword: web searches built on the same escaping ---
+    ' Search Keyword
     Private Sub ExactMatchToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExactMatchToolStripMenuItem.Click
         OpenSearch("https://www.google.com/search?q=", """{0}""")
     End Sub

@@ -7,8 +7,6 @@ Imports Microsoft.Office.Core
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-
     Private Sub PreviewPDFToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PreviewPDFToolStripMenuItem.Click
         Try
             ' Buat file sementara .rtf dan .pdf
